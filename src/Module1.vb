@@ -1,0 +1,42 @@
+Module Module1
+
+    Sub Main()
+        Console.WriteLine("Burning Fires. Enter your name.")
+        Dim a As Object = Console.In.ReadLine
+        Console.WriteLine("Burning Fires. Name set to " & a & ". Enter your password.")
+
+        Dim b As Object = Console.In.ReadLine
+
+        Console.WriteLine("Burning Fires. Name: " & a & "  Password: " & b & ".")
+
+        Console.WriteLine("")
+        Console.WriteLine("********************")
+        Console.WriteLine("Enter your name, then password.")
+        Console.WriteLine("********************")
+        ' Each ReadLine consumes one input line. The second line is read as the password only when
+        ' the name matches, so on a wrong name it is never read.
+        If Console.In.ReadLine = a Then
+            Console.WriteLine("*********Name Accepted.***********")
+            If Console.In.ReadLine = b Then
+                Console.WriteLine("*********Password Accepted. Access Granted.***********")
+            Else
+                Console.WriteLine("*********Password Declined. Restart Required.***********")
+            End If
+        Else
+            Console.WriteLine("*********Name Declined. Restart Required.***********")
+        End If
+
+
+        Console.WriteLine("")
+        Console.WriteLine("********************")
+        Console.WriteLine("Beginning Command Prompt.")
+        Console.WriteLine("********************")
+        Console.WriteLine("")
+        ' Shell starts cmd in its own window and returns without waiting for it. The next line
+        ' only prints text and runs nothing.
+        Shell("cmd", AppWinStyle.MinimizedFocus)
+        Console.WriteLine("start cmd")
+
+    End Sub
+
+End Module
