@@ -21,9 +21,11 @@ Module Module1
                 Console.WriteLine("*********Password Accepted. Access Granted.***********")
             Else
                 Console.WriteLine("*********Password Declined. Restart Required.***********")
+                Exit Sub
             End If
         Else
             Console.WriteLine("*********Name Declined. Restart Required.***********")
+            Exit Sub
         End If
 
 

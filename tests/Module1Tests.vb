@@ -17,12 +17,13 @@ Public Class Module1Tests
     End Sub
 
     <Theory>
-    <InlineData("bob", "pw", "Password Accepted. Access Granted.")>
-    <InlineData("eve", "pw", "Name Declined. Restart Required.")>
-    <InlineData("bob", "no", "Password Declined. Restart Required.")>
-    Public Sub LogInChecksNameThenPassword(name As String, password As String, expected As String)
+    <InlineData("bob", "pw", "Password Accepted. Access Granted.", True)>
+    <InlineData("eve", "pw", "Name Declined. Restart Required.", False)>
+    <InlineData("bob", "no", "Password Declined. Restart Required.", False)>
+    Public Sub LogInChecksNameThenPassword(name As String, password As String, expected As String, startsPrompt As Boolean)
         Dim output = Run("bob", "pw", name, password)
         Assert.Contains(expected, output)
+        Assert.Equal(startsPrompt, output.Contains("Beginning Command Prompt."))
     End Sub
 
     <Fact>
