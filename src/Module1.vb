@@ -2,12 +2,12 @@ Module Module1
 
     Sub Main()
         Console.WriteLine("Burning Fires. Enter your name.")
-        Dim a As Object = Console.In.ReadLine
-        Console.WriteLine("Burning Fires. Name set to " & a & ". Enter your password.")
+        Dim name As Object = Console.In.ReadLine
+        Console.WriteLine("Burning Fires. Name set to " & name & ". Enter your password.")
 
-        Dim b As Object = Console.In.ReadLine
+        Dim password As Object = Console.In.ReadLine
 
-        Console.WriteLine("Burning Fires. Name: " & a & "  Password: " & b & ".")
+        Console.WriteLine("Burning Fires. Name: " & name & "  Password: " & password & ".")
 
         Console.WriteLine("")
         Console.WriteLine("********************")
@@ -15,9 +15,9 @@ Module Module1
         Console.WriteLine("********************")
         ' Each ReadLine consumes one input line. The second line is read as the password only when
         ' the name matches, so on a wrong name it is never read.
-        If Console.In.ReadLine = a Then
+        If Console.In.ReadLine = name Then
             Console.WriteLine("*********Name Accepted.***********")
-            If Console.In.ReadLine = b Then
+            If Console.In.ReadLine = password Then
                 Console.WriteLine("*********Password Accepted. Access Granted.***********")
             Else
                 Console.WriteLine("*********Password Declined. Restart Required.***********")
