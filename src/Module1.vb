@@ -2,10 +2,10 @@ Module Module1
 
     Sub Main()
         Console.WriteLine("Burning Fires. Enter your name.")
-        Dim name As Object = Console.In.ReadLine
+        Dim name As String = Console.In.ReadLine
         Console.WriteLine("Burning Fires. Name set to " & name & ". Enter your password.")
 
-        Dim password As Object = Console.In.ReadLine
+        Dim password As String = Console.In.ReadLine
 
         Console.WriteLine("Burning Fires. Name: " & name & "  Password: " & password & ".")
 
